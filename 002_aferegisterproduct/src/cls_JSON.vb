@@ -8,7 +8,7 @@ Imports Newtonsoft.Json
 ''' body. Callers parse the JSON themselves.
 ''' </summary>
 Public Class cls_JSON
-    Const _serverurl As String = "https://vendor.example/api/afe_api.php"
+    Private ReadOnly _serverurl As String = My.Settings.ServerUrl
     Public Function JSON_PHP_Login(ByVal Email As String, ByVal Password As String) As String
         Try
             ' Every value is URL-encoded, so an & or = inside a password cannot split into extra

@@ -9,6 +9,8 @@ Public Class frmRegister
                                 48, 49, 50, 51, 52, 53, 54, 55, 56, 57}
     ' Serial substitution table; fill with the product's values.
     Private _sbox As Byte(,) = New Byte(3, 35) {}
+    Private Declare Function ReleaseCapture Lib "user32" () As Boolean
+    Private Declare Function SendMessage Lib "user32" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
 
     Public Sub New()
 
