@@ -22,6 +22,8 @@ Public Class frmShredder
     Public Shared Function GetLongPathName(<MarshalAs(UnmanagedType.LPTStr)> ByVal path As String, <MarshalAs(UnmanagedType.LPTStr)> _
     ByVal longPath As StringBuilder, ByVal longPathLength As Integer) As Integer
     End Function
+    Private Declare Function ReleaseCapture Lib "user32" () As Boolean
+    Private Declare Function SendMessage Lib "user32" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 #End Region
 #Region "Form Startup"
     Private Sub frmShredder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -329,7 +331,7 @@ Public Class frmShredder
     Private Function CheckDuplicates(ByVal name As String) As Boolean
         Dim i As Integer = 0
         Do While i <> _lbFiles.Items.Count
-            If (_lbFiles.Items.Item(i).LongText.ToString & "\" & _lbFiles.Items.Item(i).ShortText.ToString).ToUpper = name.ToUpper Then Return True
+            If (_lbFiles.Items.Item(i).LongText.ToString & DirectorySeparatorChar & _lbFiles.Items.Item(i).ShortText.ToString).ToUpper = name.ToUpper Then Return True
             i += 1
         Loop
         Return False

@@ -323,6 +323,12 @@ Public Class KryptonForm
     Public Property HeaderStyle() As HeaderStyle
     Public Property PaletteMode() As PaletteMode
 
+    ''' <summary>
+    ''' Kept but not applied: the forms keep the sizes they were designed at, as on Windows,
+    ''' instead of growing with Mono's larger default font.
+    ''' </summary>
+    Public Shadows Property AutoScaleMode() As AutoScaleMode
+
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim right As Integer = ClientSize.Width
         For Each spec As ButtonSpecAny In ButtonSpecs
