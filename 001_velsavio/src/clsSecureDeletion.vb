@@ -37,10 +37,11 @@ Public Class clsSecureDeletion
         New Byte() {&H6D, &HB6, &HDB}, New Byte() {&HB6, &HDB, &H6D}, New Byte() {&HDB, &H6D, &HB6},
         RandomBytes, RandomBytes, RandomBytes, RandomBytes}
 
-    Private ReadOnly _FilePath As String
-
+    ''' <summary>
+    ''' ShredFile names the file here and again in the method it calls; the method's path is the
+    ''' one that is overwritten.
+    ''' </summary>
     Public Sub New(ByVal FilePath As String)
-        _FilePath = FilePath
     End Sub
 
     ''' <summary>One pass of zeros.</summary>
