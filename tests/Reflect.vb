@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' The forms of both parts measure text through libgdiplus, which fails when two test classes do it at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Reaches the forms' private and Friend members, as the program's own code does.
 ''' </summary>
