@@ -239,6 +239,12 @@ Public Class KryptonGroupBox
         Controls.Add(Panel)
     End Sub
 
+    ' Mono drops the layout of a resize made while layout is suspended, so the panel is docked again.
+    Protected Overrides Sub OnCreateControl()
+        MyBase.OnCreateControl()
+        PerformLayout()
+    End Sub
+
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
     End Sub
 
