@@ -1,5 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Security.Principal
+Imports System.Threading
 Imports System.Threading.Tasks
 Imports afe_register_product
 
@@ -82,6 +84,39 @@ Public Class RegisterTests
         Finally
             File.Delete(markerFile)
             Microsoft.Win32.Registry.LocalMachine.DeleteSubKey("Software\AFEVersion", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Next and Back walk the free registration: the account page, whose Next waits for all three
+    ''' fields, the password page with Register, and back to step 1. The wizard opens only for an
+    ''' administrator, so the form is shown as one.
+    ''' </summary>
+    <Fact>
+    Public Sub NextAndBackWalkTheFreeRegistration()
+        Dim user As IPrincipal = Thread.CurrentPrincipal
+        Dim nextButton As Button = Member(_form, "_btnNext")
+        Thread.CurrentPrincipal = New GenericPrincipal(New GenericIdentity("admin"), {"Administrators"})
+        Try
+            _form.Show()
+            CallPrivate(_form, "_btnNext_Click", Nothing, EventArgs.Empty)
+            Assert.True(Member(_form, "_gbStep2").Visible)
+            Member(_form, "_txt_c_Name").Text = "Jo Smith"
+            Member(_form, "_txt_c_Email").Text = "jo@example.com"
+            Assert.False(nextButton.Enabled)
+            Member(_form, "_txt_c_Username").Text = "jo"
+            Assert.True(nextButton.Enabled)
+            CallPrivate(_form, "_btnNext_Click", Nothing, EventArgs.Empty)
+            Assert.True(Member(_form, "_gbStep3").Visible)
+            Assert.Equal("&Register", nextButton.Text)
+            CallPrivate(_form, "_btnBack_Click", Nothing, EventArgs.Empty)
+            Assert.True(Member(_form, "_gbStep2").Visible)
+            CallPrivate(_form, "_btnBack_Click", Nothing, EventArgs.Empty)
+            Assert.True(Member(_form, "_gbStep1").Visible)
+            Assert.False(Member(_form, "_btnBack").Enabled)
+        Finally
+            Thread.CurrentPrincipal = user
+            _form.Close()
         End Try
     End Sub
 End Class

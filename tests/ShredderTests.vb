@@ -83,9 +83,11 @@ Public Class ShredderTests
         Dim countFile As String = AppData & "\{" & Convert.ToBase64String(frmShredder.GenerateMD5Hash("AFECOUNTFILE")) & "}"
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(keyName)
         Dim backup As Object = If(key Is Nothing, Nothing, key.GetValue(""))
+        Dim fileBackup As String = If(File.Exists(countFile), File.ReadAllText(countFile), Nothing)
         Using form As New frmShredder()
             Try
                 Registry.CurrentUser.DeleteSubKey(keyName, False)
+                File.Delete(countFile)
                 Assert.Equal("30", form.GetUseCount())
                 For uses As Integer = 29 To 0 Step -1
                     CallPrivate(form, "SetUseCount")
@@ -98,6 +100,7 @@ Public Class ShredderTests
             Finally
                 Registry.CurrentUser.DeleteSubKey(keyName, False)
                 If backup IsNot Nothing Then Registry.CurrentUser.CreateSubKey(keyName).SetValue("", backup)
+                If fileBackup IsNot Nothing Then File.WriteAllText(countFile, fileBackup)
             End Try
         End Using
     End Sub
@@ -128,6 +131,36 @@ Public Class ShredderTests
                 Directory.Delete(folder, True)
                 File.Delete(SettingsFile)
                 If backup IsNot Nothing Then File.WriteAllText(SettingsFile, backup)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A file and a folder dropped on the list are listed with their names and folders; Remove
+    ''' takes the selected item, and once the list is empty Shred is disabled.
+    ''' </summary>
+    <Fact>
+    Public Sub DroppedItemsAreListedAndRemoved()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        Dim dropped As String() = {IO.Path.Combine(folder, "a.txt"), IO.Path.Combine(folder, "sub")}
+        Directory.CreateDirectory(dropped(1))
+        File.WriteAllText(dropped(0), "a")
+        Using form As New frmShredder()
+            Try
+                Dim items As System.Windows.Forms.ListBox.ObjectCollection = Member(form, "_lbFiles").Items
+                Dim drop As New DataObject(DataFormats.FileDrop, dropped)
+                CallPrivate(form, "_lvFilesToEncrypt_DragDrop", Nothing, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+                Assert.Equal({"a.txt", "sub"}, items.Cast(Of Object).Select(Function(item) item.ShortText))
+                Assert.Equal({folder, folder}, items.Cast(Of Object).Select(Function(item) item.LongText))
+                Assert.True(Member(form, "_btnShred").Enabled)
+                Member(form, "_lbFiles").SelectedIndex = 0
+                CallPrivate(form, "_btnClearSelected_Click", Nothing, EventArgs.Empty)
+                Assert.Equal({"sub"}, items.Cast(Of Object).Select(Function(item) item.ShortText))
+                CallPrivate(form, "_btnClearSelected_Click", Nothing, EventArgs.Empty)
+                Assert.Empty(items)
+                Assert.False(Member(form, "_btnShred").Enabled)
+            Finally
+                Directory.Delete(folder, True)
             End Try
         End Using
     End Sub
