@@ -136,6 +136,30 @@ Public Class ShredderTests
     End Sub
 
     ''' <summary>
+    ''' A chosen folder is counted and shredded file by file, down through its subfolders, a hidden
+    ''' one as well.
+    ''' </summary>
+    <Fact>
+    Public Sub FolderIsCountedAndShreddedThroughHiddenSubfolders()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        Directory.CreateDirectory(IO.Path.Combine(folder, ".sub"))
+        File.WriteAllText(IO.Path.Combine(folder, "a.txt"), "a")
+        File.WriteAllText(IO.Path.Combine(folder, ".sub", "b.txt"), "b")
+        Using form As New frmShredder()
+            Try
+                CallPrivate(form, "CalculateFolderFiles", folder)
+                Assert.Equal(2, Member(form, "FileCount"))
+                Member(form, "_pbTotal").Maximum = 2
+                CallPrivate(form, "ShredFolder", folder)
+                Assert.Equal(2, Member(form, "FilesOverwritten"))
+                Assert.Empty(Directory.GetFiles(folder, "*", SearchOption.AllDirectories))
+            Finally
+                Directory.Delete(folder, True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A file and a folder dropped on the list are listed with their names and folders; Remove
     ''' takes the selected item, and once the list is empty Shred is disabled.
     ''' </summary>

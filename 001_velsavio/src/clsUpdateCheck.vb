@@ -30,7 +30,10 @@ Public Class clsUpdateCheck
 
             File.Delete(strFileVerPath)
 
-        Catch
+        Catch ex As Exception
+            ' A check that the user asked for reports its failure; the check at startup stays silent.
+            If OnStart = False Then KryptonMessageBox.Show("The check for updates failed: " & ex.Message,
+            "Valnofen® Disk Pulverizer", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

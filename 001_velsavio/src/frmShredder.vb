@@ -10,7 +10,7 @@ Public Class frmShredder
 #Region "Global Variables"
     Private FileCount As Integer = 0
     Private FilesOverwritten As Integer = 0
-    Private Success As String = True
+    Private Success As Boolean = True
     Private NewPoint As New Point
     Private _clsSecureDeletion As clsSecureDeletion
     Private _clsVersion As clsVersion
@@ -209,7 +209,7 @@ Public Class frmShredder
         Dim i As Integer = 0
         Dim di As New DirectoryInfo(path)
         For Each files As FileSystemInfo In di.GetFileSystemInfos
-            If files.Attributes = FileAttributes.Directory Then
+            If (files.Attributes And (FileAttributes.Directory Or FileAttributes.ReparsePoint)) = FileAttributes.Directory Then
                 ShredFolder(files.FullName)
             Else
                 _lblCurrentItem.Text = "Current Item: " & files.FullName
@@ -296,7 +296,7 @@ Public Class frmShredder
     Private Sub CalculateFolderFiles(ByVal Path As String)
         Dim di As New DirectoryInfo(Path)
         For Each files As FileSystemInfo In di.GetFileSystemInfos
-            If files.Attributes = FileAttributes.Directory Then
+            If (files.Attributes And (FileAttributes.Directory Or FileAttributes.ReparsePoint)) = FileAttributes.Directory Then
                 CalculateFolderFiles(files.FullName)
             Else
                 FileCount += 1
