@@ -30,14 +30,17 @@ Public Class cls_JSON
 
             ' GetResponse throws on HTTP error statuses as well as on network failures, so both
             ' reach the Catch.
-            Dim response As WebResponse = request.GetResponse()
-            dataStream = response.GetResponseStream()
-            Dim reader As StreamReader = New StreamReader(dataStream)
-            Dim jsontext As String = reader.ReadToEnd()
-            reader.Close()
-            dataStream.Close()
-            Return jsontext
-        Catch
+            Using response As WebResponse = request.GetResponse()
+                dataStream = response.GetResponseStream()
+                Dim reader As StreamReader = New StreamReader(dataStream)
+                Dim jsontext As String = reader.ReadToEnd()
+                reader.Close()
+                dataStream.Close()
+                Return jsontext
+            End Using
+        Catch ex As Exception
+            ' An error status comes with a response of its own, which holds the connection until closed.
+            TryCast(ex, WebException)?.Response?.Close()
             ' The Boolean converts to the text "False", so callers must check for that string
             ' before parsing.
             Return False
@@ -62,14 +65,17 @@ Public Class cls_JSON
             dataStream.Write(byteArray, 0, byteArray.Length)
             dataStream.Close()
 
-            Dim response As WebResponse = request.GetResponse()
-            dataStream = response.GetResponseStream()
-            Dim reader As StreamReader = New StreamReader(dataStream)
-            Dim jsontext As String = reader.ReadToEnd()
-            reader.Close()
-            dataStream.Close()
-            Return jsontext
-        Catch
+            Using response As WebResponse = request.GetResponse()
+                dataStream = response.GetResponseStream()
+                Dim reader As StreamReader = New StreamReader(dataStream)
+                Dim jsontext As String = reader.ReadToEnd()
+                reader.Close()
+                dataStream.Close()
+                Return jsontext
+            End Using
+        Catch ex As Exception
+            ' An error status comes with a response of its own, which holds the connection until closed.
+            TryCast(ex, WebException)?.Response?.Close()
             Return False
         End Try
     End Function
@@ -93,14 +99,17 @@ Public Class cls_JSON
             dataStream.Write(byteArray, 0, byteArray.Length)
             dataStream.Close()
 
-            Dim response As WebResponse = request.GetResponse()
-            dataStream = response.GetResponseStream()
-            Dim reader As StreamReader = New StreamReader(dataStream)
-            Dim jsontext As String = reader.ReadToEnd()
-            reader.Close()
-            dataStream.Close()
-            Return jsontext
-        Catch
+            Using response As WebResponse = request.GetResponse()
+                dataStream = response.GetResponseStream()
+                Dim reader As StreamReader = New StreamReader(dataStream)
+                Dim jsontext As String = reader.ReadToEnd()
+                reader.Close()
+                dataStream.Close()
+                Return jsontext
+            End Using
+        Catch ex As Exception
+            ' An error status comes with a response of its own, which holds the connection until closed.
+            TryCast(ex, WebException)?.Response?.Close()
             Return False
         End Try
     End Function
