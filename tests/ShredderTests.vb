@@ -173,7 +173,7 @@ Public Class ShredderTests
             Try
                 Dim items As System.Windows.Forms.ListBox.ObjectCollection = Member(form, "_lbFiles").Items
                 Dim drop As New DataObject(DataFormats.FileDrop, dropped)
-                CallPrivate(form, "_lvFilesToEncrypt_DragDrop", Nothing, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+                CallPrivate(form, "_lbFiles_DragDrop", Nothing, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
                 Assert.Equal({"a.txt", "sub"}, items.Cast(Of Object).Select(Function(item) item.ShortText))
                 Assert.Equal({folder, folder}, items.Cast(Of Object).Select(Function(item) item.LongText))
                 Assert.True(Member(form, "_btnShred").Enabled)

@@ -336,7 +336,7 @@ Public Class frmShredder
         Loop
         Return False
     End Function
-    Private Sub _lvFilesToEncrypt_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _pnlDD.DragDrop, _pbDDImg.DragDrop, _lblDDDescription.DragDrop, _lblDDHeader.DragDrop, _lbFiles.DragDrop
+    Private Sub _lbFiles_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _pnlDD.DragDrop, _pbDDImg.DragDrop, _lblDDDescription.DragDrop, _lblDDHeader.DragDrop, _lbFiles.DragDrop
         Dim dupList As Boolean = False
         Try
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -372,7 +372,7 @@ Public Class frmShredder
             End
         End Try
     End Sub
-    Private Sub _lvFilesToEncrypt_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _pnlDD.DragOver, _pbDDImg.DragOver, _lblDDDescription.DragOver, _lblDDHeader.DragOver, _lbFiles.DragOver
+    Private Sub _lbFiles_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _pnlDD.DragOver, _pbDDImg.DragOver, _lblDDDescription.DragOver, _lblDDHeader.DragOver, _lbFiles.DragOver
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         End If
@@ -579,11 +579,11 @@ Public Class frmShredder
         CenterForm()
         Dim i As Integer = 0
         While i <> _lbFiles.Items.Count
-            Dim sss As String = _lbFiles.Items.Item(i).LongText.ToString & "\" & _lbFiles.Items.Item(i).ShortText.ToString
-            If File.Exists(sss) Then
+            Dim item As String = _lbFiles.Items.Item(i).LongText.ToString & "\" & _lbFiles.Items.Item(i).ShortText.ToString
+            If File.Exists(item) Then
                 FileCount += 1
-            ElseIf Directory.Exists(sss) Then
-                CalculateFolderFiles(sss)
+            ElseIf Directory.Exists(item) Then
+                CalculateFolderFiles(item)
             End If
             i += 1
         End While
