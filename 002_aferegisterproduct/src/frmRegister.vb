@@ -218,7 +218,7 @@ Public Class frmRegister
     ''' Any exception from the administrator check or the registered check is swallowed, and the
     ''' wizard opens anyway.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRegister_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             If isAdministrator() = False Then
@@ -737,12 +737,12 @@ Public Class frmRegister
                 _gbStep1.Visible = False
                 _gbStep2b.Visible = True
                 _gbStep2b.Location = New Point(12, 76)
-                _btnNext.Enabled = c2()
+                _btnNext.Enabled = CompanyFieldsFilled()
             ElseIf _rbNonCom.Checked = True Then
                 _gbStep1.Visible = False
                 _gbStep2.Visible = True
                 _gbStep2.Location = New Point(12, 76)
-                _btnNext.Enabled = c1()
+                _btnNext.Enabled = AccountFieldsFilled()
             End If
 
         ElseIf pagecount = 1 Then
@@ -753,14 +753,14 @@ Public Class frmRegister
                 _gbStep2b.Visible = False
                 _gbStep2.Visible = True
                 _gbStep2.Location = New Point(12, 76)
-                _btnNext.Enabled = c1()
+                _btnNext.Enabled = AccountFieldsFilled()
 
             ElseIf _rbNonCom.Checked = True Then
                 _gbStep2.Visible = False
                 _gbStep3.Visible = True
                 _gbStep3.Location = New Point(12, 76)
                 _btnNext.Text = "&Register"
-                _btnNext.Enabled = c3()
+                _btnNext.Enabled = PasswordFieldsFilled()
             End If
         ElseIf pagecount = 2 Then
             If _rbCom.Checked = True Then
@@ -768,7 +768,7 @@ Public Class frmRegister
                 _gbStep3.Visible = True
                 _gbStep3.Location = New Point(12, 76)
                 _btnNext.Text = "&Register"
-                _btnNext.Enabled = c3()
+                _btnNext.Enabled = PasswordFieldsFilled()
             ElseIf _rbNonCom.Checked = True Then
                 Dim bb As Boolean = CheckAccountInformation()
                 ' For errors other than the password, Back returns to the account page and lowers
@@ -804,7 +804,7 @@ Public Class frmRegister
             _gbStep2.Visible = True
             _gbStep2.Location = New Point(12, 76)
             _btnNext.Text = "&Next"
-            _btnNext.Enabled = c1()
+            _btnNext.Enabled = AccountFieldsFilled()
             Return
         End If
 
@@ -825,18 +825,18 @@ Public Class frmRegister
                 _gbStep2.Visible = False
                 _gbStep2b.Visible = True
                 _gbStep2b.Location = New Point(12, 76)
-                _btnNext.Enabled = c2()
+                _btnNext.Enabled = CompanyFieldsFilled()
             ElseIf _rbNonCom.Checked = True Then
                 _gbStep3.Visible = False
                 _gbStep2.Visible = True
                 _gbStep2.Location = New Point(12, 76)
-                _btnNext.Enabled = c1()
+                _btnNext.Enabled = AccountFieldsFilled()
             End If
         ElseIf pagecount = 3 Then
             _gbStep3.Visible = False
             _gbStep2.Visible = True
             _gbStep2.Location = New Point(12, 76)
-            _btnNext.Enabled = c1()
+            _btnNext.Enabled = AccountFieldsFilled()
         End If
         ' Only pages with a Register button change this caption, so going back always restores it.
         _btnNext.Text = "&Next"
@@ -851,7 +851,7 @@ Public Class frmRegister
         _gbStep2c.Visible = True
         _gbStep2c.Location = New Point(12, 76)
         _btnNext.Text = "&Register"
-        _btnNext.Enabled = c4()
+        _btnNext.Enabled = SignInFieldsFilled()
     End Sub
 
     Private Sub _lnkCA_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _lnkCA.LinkClicked
@@ -865,7 +865,7 @@ Public Class frmRegister
     ''' Next is enabled only when full name, email and username are all non-empty. The TextChanged
     ''' handlers below keep the button in step as the user types.
     ''' </summary>
-    Function c1() As Boolean
+    Function AccountFieldsFilled() As Boolean
         If _txt_c_Name.Text = Nothing Or _txt_c_Email.Text = Nothing Or _txt_c_Username.Text = Nothing Then
             Return False
         Else
@@ -876,7 +876,7 @@ Public Class frmRegister
     ''' <summary>
     ''' Requires both company name and registration key.
     ''' </summary>
-    Function c2() As Boolean
+    Function CompanyFieldsFilled() As Boolean
         If _txt_r_CompanyName.Text = Nothing Or _txt_r_RegistrationKey.Text = Nothing Then
             Return False
         Else
@@ -887,7 +887,7 @@ Public Class frmRegister
     ''' <summary>
     ''' Requires both password boxes.
     ''' </summary>
-    Function c3() As Boolean
+    Function PasswordFieldsFilled() As Boolean
         If _txt_c_Password.Text = Nothing Or _txt_c_ConfirmPassword.Text = Nothing Then
             Return False
         Else
@@ -898,7 +898,7 @@ Public Class frmRegister
     ''' <summary>
     ''' Requires both sign-in email and password.
     ''' </summary>
-    Function c4() As Boolean
+    Function SignInFieldsFilled() As Boolean
         If _txt_v_Email.Text = Nothing Or _txt_v_Password.Text = Nothing Then
             Return False
         Else
@@ -907,19 +907,19 @@ Public Class frmRegister
     End Function
 
     Private Sub _txt_c_Name_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _txt_c_Name.TextChanged, _txt_c_Email.TextChanged, _txt_c_Username.TextChanged
-        _btnNext.Enabled = c1()
+        _btnNext.Enabled = AccountFieldsFilled()
     End Sub
 
     Private Sub _txt_r_CompanyName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _txt_r_CompanyName.TextChanged, _txt_r_RegistrationKey.TextChanged
-        _btnNext.Enabled = c2()
+        _btnNext.Enabled = CompanyFieldsFilled()
     End Sub
 
     Private Sub _txt_c_Password_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _txt_c_Password.TextChanged, _txt_c_ConfirmPassword.TextChanged
-        _btnNext.Enabled = c3()
+        _btnNext.Enabled = PasswordFieldsFilled()
     End Sub
 
     Private Sub _txt_v_Email_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _txt_v_Email.TextChanged, _txt_v_Password.TextChanged
-        _btnNext.Enabled = c4()
+        _btnNext.Enabled = SignInFieldsFilled()
     End Sub
 
     ''' <summary>
