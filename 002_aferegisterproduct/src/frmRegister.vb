@@ -58,7 +58,6 @@ Public Class frmRegister
     Private Sub CheckRegisterCommercial()
         Threading.Thread.Sleep(1000)
         _btnNext.Enabled = False
-        _btnNext.Enabled = False
         _btnCancel.Text = "Close"
         If _txt_c_Name.Text = Nothing Or _txt_c_Email.Text = Nothing = True Then
 
@@ -456,8 +455,8 @@ Public Class frmRegister
     End Function
     Dim CurrentUser As String = Nothing
     Dim responder As String
-    Dim arguments As Object = Nothing
-    Dim pagecount As Object = 0
+    Dim arguments As String() = Nothing
+    Dim pagecount As Integer = 0
     Dim FullName As String
 
     ''' <summary>
@@ -466,21 +465,18 @@ Public Class frmRegister
     ''' </summary>
     Public Sub DoWork_CreateAccount()
         Dim clsJSON As New cls_JSON
-        Dim response As String = clsJSON.JSON_PHP_Register(arguments(0), arguments(1), arguments(2), arguments(3))
-        responder = response
+        responder = clsJSON.JSON_PHP_Register(arguments(0), arguments(1), arguments(2), arguments(3))
     End Sub
 
     Private Function CheckAccountInformation()
         Try
-            Dim vv As Boolean = CheckOnlineRegInformation(_txt_c_Username.Text, _txt_c_Email.Text, _txt_c_Name.Text, _txt_c_Password.Text, _txt_c_ConfirmPassword.Text)
-            If vv = False Then
+            If CheckOnlineRegInformation(_txt_c_Username.Text, _txt_c_Email.Text, _txt_c_Name.Text, _txt_c_Password.Text, _txt_c_ConfirmPassword.Text) = False Then
                 Return False
             End If
             Dim backgroundWorker As New System.ComponentModel.BackgroundWorker
             backgroundWorker.WorkerSupportsCancellation = True
             AddHandler backgroundWorker.DoWork, AddressOf DoWork_CreateAccount
 
-            Dim result As String = Nothing
 
             ' arguments is a shared field read by the worker, so it is filled before
             ' RunWorkerAsync starts.
@@ -515,9 +511,7 @@ Public Class frmRegister
                 Threading.Thread.Sleep(100)
             End While
 
-            result = responder
-
-            Dim parsedObject As JObject = JObject.Parse(result)
+            Dim parsedObject As JObject = JObject.Parse(responder)
 
             ' The reply is JSON with a boolean "status" and a "server" text shown to the user on
             ' failure.
@@ -541,13 +535,11 @@ Public Class frmRegister
 
     Public Sub DoWork_login()
         Dim clsJSON As New cls_JSON
-        Dim response As String = clsJSON.JSON_PHP_Login(arguments(0), arguments(1))
-        responder = response
+        responder = clsJSON.JSON_PHP_Login(arguments(0), arguments(1))
     End Sub
     Public Sub DoWork_Update()
         Dim clsJSON As New cls_JSON
-        Dim response As String = clsJSON.JSON_PHP_UPDATE(arguments(0), arguments(1), arguments(2))
-        responder = response
+        responder = clsJSON.JSON_PHP_UPDATE(arguments(0), arguments(1), arguments(2))
     End Sub
 
     ''' <summary>
@@ -563,7 +555,6 @@ Public Class frmRegister
         AddHandler backgroundWorker.DoWork, AddressOf DoWork_login
         AddHandler backgroundWorker2.DoWork, AddressOf DoWork_Update
 
-        Dim result As String = Nothing
 
         arguments = New String() {Nothing, Nothing}
         arguments(0) = _txt_v_Email.Text
@@ -590,9 +581,7 @@ Public Class frmRegister
             Threading.Thread.Sleep(100)
         End While
 
-        result = responder
-
-        Dim parsedObject As JObject = JObject.Parse(result)
+        Dim parsedObject As JObject = JObject.Parse(responder)
 
         Dim status As Boolean = Convert.ToBoolean(parsedObject("status"))
         Dim message As String = Convert.ToString(parsedObject("server"))
@@ -613,8 +602,6 @@ Public Class frmRegister
                 While True
                     Dim _fullname As String = KryptonInputBox.Show("Please enter your full name for you Valnofen® Account.", "Registration")
                     If _fullname <> Nothing = True And ValidateFullname(_fullname) Then
-                        Dim result2 As String = Nothing
-
                         ' This array replaces the sign-in arguments. The order must be full name,
                         ' email, password, as DoWork_Update reads it.
                         arguments = New String() {Nothing, Nothing, Nothing}
@@ -640,9 +627,7 @@ Public Class frmRegister
                             Threading.Thread.Sleep(100)
                         End While
 
-                        result2 = responder
-
-                        Dim parsedObject3 As JObject = JObject.Parse(result2)
+                        Dim parsedObject3 As JObject = JObject.Parse(responder)
 
                         Dim status2 As Boolean = Convert.ToBoolean(parsedObject3("status"))
                         Dim message2 As String = Convert.ToString(parsedObject3("server"))
@@ -770,24 +755,24 @@ Public Class frmRegister
                 _btnNext.Text = "&Register"
                 _btnNext.Enabled = PasswordFieldsFilled()
             ElseIf _rbNonCom.Checked = True Then
-                Dim bb As Boolean = CheckAccountInformation()
+                Dim Account_valid As Boolean = CheckAccountInformation()
                 ' For errors other than the password, Back returns to the account page and lowers
                 ' pagecount to match. A password error keeps the user on the password page.
-                If bb = False And Password_fuckup = False Then
+                If Account_valid = False And Password_fuckup = False Then
                     _btnBack.PerformClick()
                 End If
-                If bb = False Then
+                If Account_valid = False Then
                     Return
                 End If
                 CheckRegisterFree()
                 Return
             End If
         ElseIf pagecount = 3 Then
-            Dim bb As Boolean = CheckAccountInformation()
-            If bb = False And Password_fuckup = False Then
+            Dim Account_valid As Boolean = CheckAccountInformation()
+            If Account_valid = False And Password_fuckup = False Then
                 _btnBack.PerformClick()
             End If
-            If bb = False Then
+            If Account_valid = False Then
                 Return
             End If
             CheckRegisterCommercial()
